@@ -74,11 +74,11 @@ Public Class Form1
             If TeamOptions = 0 Then
                 RadioButton10.Checked = True
             ElseIf TeamOptions = 134742528 Then
-                RadioButton7.Checked = True
-            ElseIf TeamOptions = 134743040 Then
                 RadioButton9.Checked = True
-            ElseIf TeamOptions = 134742536 Then
+            ElseIf TeamOptions = 134743040 Then
                 RadioButton8.Checked = True
+            ElseIf TeamOptions = 134742536 Then
+                RadioButton7.Checked = True
             End If
             ContextMenuStrip1.Enabled = True
             ' The image goes through a temporary file that is deleted after loading. It is deleted

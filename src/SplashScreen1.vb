@@ -1,0 +1,7 @@
+Public Class SplashScreen1
+    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ApplicationTitle.Text = My.Application.Info.Title
+        Version.Text = "Version " & My.Application.Info.Version.ToString()
+        Copyright.Text = My.Application.Info.Copyright
+    End Sub
+End Class
