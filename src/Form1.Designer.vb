@@ -366,7 +366,7 @@ Partial Class Form1
         Me.RadioButton8.Size = New System.Drawing.Size(123, 17)
         Me.RadioButton8.TabIndex = 1
         Me.RadioButton8.TabStop = True
-        Me.RadioButton8.Text = "2 Teams CTF/Inf TS"
+        Me.RadioButton8.Text = "4 Teams CTF/Inf TS"
         Me.RadioButton8.UseVisualStyleBackColor = True
         '
         'RadioButton10

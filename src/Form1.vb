@@ -126,15 +126,21 @@ Public Class Form1
 
     Private Sub Save_Changes(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         Dim MsgBoxo As Integer
-        Me.savemenu()
+        Try
+            Me.savemenu()
+        Catch ex As Exception
+            MsgBoxo = MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End Try
         MsgBoxo = MsgBox("DONE!", MsgBoxStyle.Exclamation, "Done!")
     End Sub
 
     Public Sub savemenu()
         Dim MainM As New MainMenuEdit
-        ' CType to Short throws on text that is not a number or is outside -32768 to 32767. With
-        ' no Try here, a bad Value stops the save before anything is written. A bad Next Value
-        ' stops it after the names, descriptions and scenario are already written.
+        ' CType to Short throws on text that is not a number or is outside -32768 to 32767. Both
+        ' numbers are converted before the first write, so a bad Value or Next Value stops the
+        ' save before anything is written.
+        Dim NextValue As Short = CType(NxtValue.Text, Short)
         MainM.WriteValue(TextBox44.Text, ComboBox3.Text, 0, CType(TextBox27.Text, Short))
         MainM.WriteName(TextBox44.Text, ComboBox3.Text, HexToDec("C"), NameEng.Text)
         MainM.WriteName(TextBox44.Text, ComboBox3.Text, HexToDec("8C"), NameGerm.Text)
@@ -144,7 +150,7 @@ Public Class Form1
         MainM.WriteDiscription(TextBox44.Text, ComboBox3.Text, HexToDec("44C"), DescripGerm.Text)
         MainM.WriteDiscription(TextBox44.Text, ComboBox3.Text, HexToDec("54C"), DescripFren.Text)
         MainM.WriteSecenarioName(TextBox44.Text, ComboBox3.Text, HexToDec("B4C"), ScnrName.Text)
-        MainM.WriteValue(TextBox44.Text, ComboBox3.Text, HexToDec("C4C"), CType(NxtValue.Text, Short))
+        MainM.WriteValue(TextBox44.Text, ComboBox3.Text, HexToDec("C4C"), NextValue)
         ' If neither lock button is checked, the lock field is left untouched.
         If RadioButton11.Checked = True Then
             MainM.WriteLocked(TextBox44.Text, ComboBox3.Text, HexToDec("C50"), 1)
@@ -183,11 +189,11 @@ Public Class Form1
         Dim MainB As New MainMenuRead
         If ImageLoad.ShowDialog = Windows.Forms.DialogResult.OK Then
             MainM.InjectImage(TextBox44.Text, ComboBox3.Text, ImageLoad.FileName)
+            MainB.PreviewImage(TextBox44.Text, ComboBox3.Text, "C:\Temp.dds")
+            Me.loadimage("C:\Temp.dds")
+            Kill("C:\Temp.dds")
+            MsgBoxo = MsgBox("Done injecting Image!", MsgBoxStyle.Information, "Done!")
         End If
-        MainB.PreviewImage(TextBox44.Text, ComboBox3.Text, "C:\Temp.dds")
-        Me.loadimage("C:\Temp.dds")
-        Kill("C:\Temp.dds")
-        MsgBoxo = MsgBox("Done injecting Image!", MsgBoxStyle.Information, "Done!")
 
     End Sub
 
@@ -239,27 +245,28 @@ Public Class Form1
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Resign.Click
         ' Both streams allow ReadWrite sharing. Without it, opening the writer while the reader is
         ' open on the same file would fail.
-        Dim fs As New BinaryReader(New FileStream(TextBox44.Text, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
-        Dim fs1 As New BinaryWriter(New FileStream(TextBox44.Text, FileMode.Open, FileAccess.Write, FileShare.ReadWrite))
-        Dim cryptdword As Integer = 0
-        fs.BaseStream.Seek(2048, SeekOrigin.Begin)
-        ' XORs every 4-byte little-endian word from offset 2048 to the end into one value. For
-        ' example, words 1 and 3 give 2. If the length past 2048 is not a multiple of 4, the
-        ' trailing bytes are skipped.
-        For X As Integer = 2048 To fs.BaseStream.Length - 4 Step 4
-            cryptdword = cryptdword Xor fs.ReadInt32()
-        Next
+        Using fs As New BinaryReader(New FileStream(TextBox44.Text, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)),
+              fs1 As New BinaryWriter(New FileStream(TextBox44.Text, FileMode.Open, FileAccess.Write, FileShare.ReadWrite))
+            Dim cryptdword As Integer = 0
+            fs.BaseStream.Seek(2048, SeekOrigin.Begin)
+            ' XORs every 4-byte little-endian word from offset 2048 to the end into one value. For
+            ' example, words 1 and 3 give 2. If the length past 2048 is not a multiple of 4, the
+            ' trailing bytes are skipped.
+            For X As Integer = 2048 To fs.BaseStream.Length - 4 Step 4
+                cryptdword = cryptdword Xor fs.ReadInt32()
+            Next
 
-        ' The signature is stored at offset 720. That is below 2048, so writing it does not change
-        ' the range it was computed from.
-        fs1.BaseStream.Seek(720, SeekOrigin.Begin)
-        fs1.Write(cryptdword)
+            ' The signature is stored at offset 720. That is below 2048, so writing it does not change
+            ' the range it was computed from.
+            fs1.BaseStream.Seek(720, SeekOrigin.Begin)
+            fs1.Write(cryptdword)
 
-        fs.BaseStream.Close()
-        fs1.BaseStream.Close()
-        fs.Close()
-        fs1.Close()
+            fs.BaseStream.Close()
+            fs1.BaseStream.Close()
+            fs.Close()
+            fs1.Close()
 
-        MsgBox("Done resigning the MainMenu! The new sig is : 0x" & [Hex](cryptdword) & ".", MsgBoxStyle.Exclamation, "Done!")
+            MsgBox("Done resigning the MainMenu! The new sig is : 0x" & [Hex](cryptdword) & ".", MsgBoxStyle.Exclamation, "Done!")
+        End Using
     End Sub
 End Class

@@ -14,6 +14,16 @@ Public Class Form1Tests
         Return {form.NameEng.Visible, form.NameGerm.Visible, form.NameFren.Visible, form.DescripEng.Visible, form.DescripGerm.Visible, form.DescripFren.Visible}
     End Function
 
+    ''' <summary>Clicks the item while a timer closes the modal message box that the click shows.</summary>
+    Private Shared Sub ClickClosingMessages(ByVal form As Form1, ByVal item As ToolStripItem)
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
+            closer.Start()
+            item.Enabled = True
+            item.PerformClick()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub StartSelectsEnglishAndShowsItsBoxesAlone()
         Using form As New Form1
@@ -21,6 +31,7 @@ Public Class Form1Tests
             Assert.NotNull(form.PictureBox2.Image)
             Assert.True(form.RadioButton1.Checked)
             Assert.Equal({True, False, False, True, False, False}, NamesAndDescriptionsShown(form))
+            Assert.Equal(4, form.GroupBox2.Controls.Cast(Of Control)().Select(Function(c) c.Text).Distinct().Count())
         End Using
     End Sub
 
@@ -115,14 +126,23 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub SavingABadNextValueWritesNothingAndShowsTheError()
+        Dim map As String = TestMap.Create()
+        Dim before() As Byte = File.ReadAllBytes(map)
+        Using form As Form1 = OpenOn(map)
+            form.ComboBox3.SelectedIndex = 1
+            form.NameEng.Text = "Changed"
+            form.NxtValue.Text = "abc"
+            ClickClosingMessages(form, form.ToolStripButton2)
+        End Using
+        Assert.Equal(before, File.ReadAllBytes(map))
+    End Sub
+
+    <Fact>
     Public Sub ResignWritesTheXorOfTheWordsFrom2048At720()
         Dim map As String = TestMap.Create()
-        Using form As Form1 = OpenOn(map), closer As New Timer With {.Interval = 200}
-            ' Resign's message box is modal: the timer closes it.
-            AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
-            closer.Start()
-            form.Resign.Enabled = True
-            form.Resign.PerformClick()
+        Using form As Form1 = OpenOn(map)
+            ClickClosingMessages(form, form.Resign)
         End Using
         Dim bytes() As Byte = File.ReadAllBytes(map)
         Dim expected As Integer = 0
