@@ -99,7 +99,6 @@ Public Class Form1
         MenuImageDialog.FileName = "mainmenu"
         If MenuImageDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             TextBox44.Text = MenuImageDialog.FileName
-            Dim MeesageBox As Integer
             Dim selection As Integer
             Dim MainM As New MainMenuRead
             If MainM.GetIntName(TextBox44.Text) = "mainmenu" Then
@@ -116,7 +115,7 @@ Public Class Form1
                 ' Setting the index fires Change_Chunk, which loads slot 1.
                 ComboBox3.SelectedIndex = 0
             Else
-                MeesageBox = MsgBox("Yo,Numb nuts, This is a MAINMENU EDITOR, not a MAP EDITOR!", MsgBoxStyle.Exclamation, "")
+                MsgBox("Yo,Numb nuts, This is a MAINMENU EDITOR, not a MAP EDITOR!", MsgBoxStyle.Exclamation, "")
                 ' Reopens the dialog. This repeats until a valid file is chosen or the dialog is
                 ' cancelled.
                 ToolStripButton1.PerformClick()
@@ -125,14 +124,13 @@ Public Class Form1
     End Sub
 
     Private Sub Save_Changes(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        Dim MsgBoxo As Integer
         Try
             Me.savemenu()
         Catch ex As Exception
-            MsgBoxo = MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
             Exit Sub
         End Try
-        MsgBoxo = MsgBox("DONE!", MsgBoxStyle.Exclamation, "Done!")
+        MsgBox("DONE!", MsgBoxStyle.Exclamation, "Done!")
     End Sub
 
     Public Sub savemenu()
@@ -171,19 +169,17 @@ Public Class Form1
 
     Private Sub ExtractBitmapRightClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtractBitmapToolStripMenuItem.Click
         Dim ImageSave As New SaveFileDialog
-        Dim MsgBoxo As Integer
         ImageSave.Filter = "DDS File (*.dds)|*.dds"
         ImageSave.FileName = NameEng.Text + " MainMenu Image"
         Dim MainM As New MainMenuRead
         If ImageSave.ShowDialog = Windows.Forms.DialogResult.OK Then
             MainM.ExtractImage(TextBox44.Text, ComboBox3.Text, ImageSave.FileName)
-            MsgBoxo = MsgBox("Done extracting Image!", MsgBoxStyle.Information, "Done!")
+            MsgBox("Done extracting Image!", MsgBoxStyle.Information, "Done!")
         End If
     End Sub
 
     Private Sub InjectBitmapRightClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InjectBitmapToolStripMenuItem.Click
         Dim ImageLoad As New OpenFileDialog
-        Dim MsgBoxo As Integer
         ImageLoad.Filter = "DDS File (*.dds)|*.dds"
         Dim MainM As New MainMenuEdit
         Dim MainB As New MainMenuRead
@@ -192,7 +188,7 @@ Public Class Form1
             MainB.PreviewImage(TextBox44.Text, ComboBox3.Text, "C:\Temp.dds")
             Me.loadimage("C:\Temp.dds")
             Kill("C:\Temp.dds")
-            MsgBoxo = MsgBox("Done injecting Image!", MsgBoxStyle.Information, "Done!")
+            MsgBox("Done injecting Image!", MsgBoxStyle.Information, "Done!")
         End If
 
     End Sub
