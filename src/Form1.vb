@@ -157,13 +157,13 @@ Public Class Form1
         End If
 
         If RadioButton10.Checked = True Then
-            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), CType(0, Integer))
+            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), 0)
         ElseIf RadioButton9.Checked = True Then
-            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), CType(134742528, Integer))
+            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), 134742528)
         ElseIf RadioButton8.Checked = True Then
-            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), CType(134743040, Integer))
+            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), 134743040)
         ElseIf RadioButton7.Checked = True Then
-            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), CType(134742536, Integer))
+            MainM.WriteTeamOptions(TextBox44.Text, ComboBox3.Text, HexToDec("C54"), 134742536)
         End If
     End Sub
 
