@@ -204,7 +204,6 @@ Public Class Form1
                 PictureBox1.Visible = False
                 Exit Sub
             End If
-            Dim img As String = imagepath
             Dim tex As Texture
             Dim dev As Device
             Dim param(0) As PresentParameters
@@ -220,7 +219,7 @@ Public Class Form1
             ' A Direct3D device is created only so TextureLoader can decode the DDS. The result is
             ' saved as BMP for the PictureBox, and the device is disposed on each call.
             dev = New Device(0, DeviceType.Hardware, Me, CreateFlags.SoftwareVertexProcessing, param)
-            tex = TextureLoader.FromFile(dev, img)
+            tex = TextureLoader.FromFile(dev, imagepath)
 
             strm = TextureLoader.SaveToStream(ImageFileFormat.Bmp, tex)
             tex.Dispose()
