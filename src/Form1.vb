@@ -207,13 +207,11 @@ Public Class Form1
             Dim tex As Texture
             Dim dev As Device
             Dim param(0) As PresentParameters
-            Dim fmt As Format
             Dim pam As New PresentParameters()
             Dim strm As GraphicsStream
             Dim bmp As Bitmap
 
             pam.SwapEffect = SwapEffect.Discard
-            fmt = Manager.Adapters(0).CurrentDisplayMode.Format
             pam.Windowed = True
             param(0) = pam
             ' A Direct3D device is created only so TextureLoader can decode the DDS. The result is

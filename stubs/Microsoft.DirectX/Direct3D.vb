@@ -1,5 +1,5 @@
-' Stand-in for Managed DirectX's Direct3D: the device, adapters and present parameters are plain
-' stand-ins of a renderer; TextureLoader really decodes a DDS file, through Pfim.
+' Stand-in for Managed DirectX's Direct3D: the device and present parameters are plain stand-ins
+' of a renderer; TextureLoader really decodes a DDS file, through Pfim.
 
 Namespace Direct3D
     Public Enum DeviceType
@@ -14,10 +14,6 @@ Namespace Direct3D
         Discard = 1
     End Enum
 
-    Public Enum Format
-        X8R8G8B8 = 22
-    End Enum
-
     Public Enum ImageFileFormat
         Bmp = 0
     End Enum
@@ -25,22 +21,6 @@ Namespace Direct3D
     Public Class PresentParameters
         Public SwapEffect As SwapEffect
         Public Windowed As Boolean
-    End Class
-
-    Public Class DisplayMode
-        Public ReadOnly Property Format As Format = Format.X8R8G8B8
-    End Class
-
-    Public Class AdapterInformation
-        Public ReadOnly Property CurrentDisplayMode As New DisplayMode
-    End Class
-
-    Public Class Manager
-        Public Shared ReadOnly Property Adapters(ByVal index As Integer) As AdapterInformation
-            Get
-                Return New AdapterInformation
-            End Get
-        End Property
     End Class
 
     Public Class Device
